@@ -3,7 +3,7 @@
 # stopped; "./run.sh test" runs the tests against it instead and exits with their status.
 set -eu
 cd "$(dirname "$0")"
-command -v mcs fastcgi-mono-server4 nginx >/dev/null ||
+type -P mcs fastcgi-mono-server4 nginx >/dev/null ||
   { apt-get update && apt-get install -y mono-devel mono-fastcgi-server4 nginx-light; }
 dotnet build src
 tmp=$(mktemp -d)

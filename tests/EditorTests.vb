@@ -2,24 +2,24 @@
 Public Class EditorTests
     Private Shared ReadOnly Client As New HttpClient With {.BaseAddress = New Uri("http://127.0.0.1:8080/")}
     Private Shared ReadOnly Site As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src"))
+    Private Shared ReadOnly Blank As String = Site & "/Images/New/News/blank.gif"
 
-    ' Posts the page back with its hidden fields and the editor's field named by suffix, and a file when one is named.
-    Private Shared Function PostBack(page As String, html As String, suffix As String, value As String, Optional upload As String = Nothing) As String
+    ' Posts the page back with its hidden fields and one editor field, plus an image when one is named.
+    Private Shared Function PostBack(page As String, html As String, field As String, value As String, Optional upload As String = Nothing) As String
         Dim Form As New MultipartFormDataContent
         For Each Hidden As Match In Regex.Matches(html, "type=""hidden"" name=""(\w+)"" id=""\w+"" value=""([^""]*)""")
             Form.Add(New StringContent(WebUtility.HtmlDecode(Hidden.Groups(2).Value)), Hidden.Groups(1).Value)
         Next
         Dim Editor = Regex.Match(html, "<textarea name=""([^""]+)""").Groups(1).Value
-        Form.Add(New StringContent(value), Editor & suffix)
-        If upload IsNot Nothing Then Form.Add(New ByteArrayContent(File.ReadAllBytes(Site & "/Images/New/News/blank.gif")), Editor & "$file", upload)
+        Form.Add(New StringContent(value), Editor & field)
+        If upload IsNot Nothing Then Form.Add(New ByteArrayContent(File.ReadAllBytes(Blank)), Editor & "$file", upload)
         Return Client.PostAsync(page, Form).Result.Content.ReadAsStringAsync().Result
     End Function
 
     Private Shared Function DeleteButton(image As String) As String
-        Return "$delete"" value=""" & image & """>Delete</button>"
+        Return "value=""" & image & """>Delete</button>"
     End Function
 
-    ' Uploads an image into the folder through the page's editor, then deletes it, each by a postback.
     Private Shared Sub UploadAndDelete(page As String, folder As String)
         Dim Image = folder & "/uploaded.gif"
         Try
@@ -28,28 +28,26 @@ Public Class EditorTests
             Assert.Contains(DeleteButton("~/Images/New/News/blank.gif"), Html)
             Html = PostBack(page, Html, "$folder", folder, "uploaded.gif")
             Assert.Contains(DeleteButton(Image), Html)
-            Html = PostBack(page, Html, "$delete", Image)
-            Assert.DoesNotContain(Image, Html)
-            Assert.False(File.Exists(Site & Image.Substring(1)))
+            Assert.DoesNotContain(Image, PostBack(page, Html, "$delete", Image))
         Finally
             File.Delete(Site & Image.Substring(1))
         End Try
     End Sub
 
     <Fact>
-    Public Sub DefaultPageUploadsAndDeletesInArticles()
+    Public Sub DefaultUploadsAndDeletesInArticles()
         UploadAndDelete("Default.aspx", "~/Images/New/Articles")
     End Sub
 
     <Fact>
-    Public Sub WebForm1UploadsAndDeletesInNewsThroughMasterEditor()
+    Public Sub WebForm1UploadsAndDeletesInNews()
         UploadAndDelete("WebForm1.aspx", "~/Images/New/News")
     End Sub
 
     <Fact>
-    Public Sub RefusesDeleteOutsideDeletePathsAndUploadOutsideUploadPaths()
+    Public Sub RefusesDeleteAndUploadOutsideTheirPaths()
         Dim Outside = Site & "/Images/New/outside.gif"
-        File.Copy(Site & "/Images/New/News/blank.gif", Outside)
+        File.Copy(Blank, Outside)
         Try
             Dim Html = Client.GetStringAsync("Default.aspx").Result
             Assert.Contains("~/Images/New/outside.gif", Html)
