@@ -5,7 +5,7 @@ Public Class EditorTests
     Private Shared ReadOnly Blank As String = Site & "/Images/New/News/blank.gif"
 
     ' Posts the page back with its hidden fields and one editor field, plus an image when one is named.
-    Private Shared Function PostBack(page As String, html As String, field As String, value As String, Optional upload As String = Nothing) As String
+    Private Shared Function PostBack(ByVal page As String, ByVal html As String, ByVal field As String, ByVal value As String, Optional ByVal upload As String = Nothing) As String
         Dim Form As New MultipartFormDataContent
         For Each Hidden As Match In Regex.Matches(html, "type=""hidden"" name=""(\w+)"" id=""\w+"" value=""([^""]*)""")
             Form.Add(New StringContent(WebUtility.HtmlDecode(Hidden.Groups(2).Value)), Hidden.Groups(1).Value)
@@ -16,11 +16,11 @@ Public Class EditorTests
         Return Client.PostAsync(page, Form).Result.Content.ReadAsStringAsync().Result
     End Function
 
-    Private Shared Function DeleteButton(image As String) As String
+    Private Shared Function DeleteButton(ByVal image As String) As String
         Return "value=""" & image & """>Delete</button>"
     End Function
 
-    Private Shared Sub UploadAndDelete(page As String, folder As String)
+    Private Shared Sub UploadAndDelete(ByVal page As String, ByVal folder As String)
         Dim Image = folder & "/uploaded.gif"
         Try
             Dim Html = Client.GetStringAsync(page).Result

@@ -25,19 +25,19 @@ Public Class RadEditor
     End Property
 
     ' True where the virtual path is one of the roots or lies below one.
-    Private Function Inside(virtualPath As String, roots As String()) As Boolean
+    Private Function Inside(ByVal virtualPath As String, ByVal roots As String()) As Boolean
         Dim Full = MapPathSecure(virtualPath) & "/"
         Return roots.Any(Function(root) Full.StartsWith(MapPathSecure(root) & "/"))
     End Function
 
     ' The virtual paths of the files or folders below a root, sub-folders included.
-    Private Function Below(root As String, files As Boolean) As IEnumerable(Of String)
+    Private Function Below(ByVal root As String, ByVal files As Boolean) As IEnumerable(Of String)
         Dim Folder = MapPathSecure(root)
         Dim Found = If(files, Directory.GetFiles(Folder, "*", SearchOption.AllDirectories), Directory.GetDirectories(Folder, "*", SearchOption.AllDirectories))
         Return Found.Select(Function(f) root & f.Substring(Folder.Length))
     End Function
 
-    Protected Overrides Sub OnLoad(e As EventArgs)
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
         MyBase.OnLoad(e)
         Page.Form.Enctype = "multipart/form-data"
         Dim Target = Page.Request.Form(UniqueID & "$delete")
@@ -49,7 +49,7 @@ Public Class RadEditor
         End If
     End Sub
 
-    Protected Overrides Sub Render(writer As HtmlTextWriter)
+    Protected Overrides Sub Render(ByVal writer As HtmlTextWriter)
         writer.Write("<textarea name=""{0}"">{1}</textarea><div>", UniqueID, HttpUtility.HtmlEncode(Page.Request.Form(UniqueID)))
         For Each Image In ImageManager.ViewPaths.SelectMany(Function(root) Below(root, True))
             writer.Write("<p><img src=""{0}"" height=""40""/> {1}", ResolveUrl(Image), HttpUtility.HtmlEncode(Image))
